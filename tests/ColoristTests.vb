@@ -62,12 +62,10 @@ Public Class ColoristTests
             Assert.Equal({-1, -1}, {Window.cmbWebColor.SelectedIndex, Window.cmbSystemColor.SelectedIndex})
             Assert.Equal(0, Window.lstMemo.SelectedIndex)
 
-            Window.pltGreen.nudValue.Text = "20"
-            Assert.Equal(&H20, Window.pltGreen.nudValue.Value)
+            Assert.Equal(&H20, TypeInto(Window.pltGreen.nudValue, "20"))
             Assert.Equal(&H20, Current(Window).G)
             Window.tsmBase10.PerformClick()
-            Window.pltGreen.nudValue.Text = "20"
-            Assert.Equal(20, Window.pltGreen.nudValue.Value)
+            Assert.Equal(20, TypeInto(Window.pltGreen.nudValue, "20"))
             Assert.Equal(20, Current(Window).G)
 
             Raise(Window.pltBlue.nudValue, "OnKeyDown", New KeyEventArgs(Keys.PageUp))

@@ -48,6 +48,13 @@ Friend Module Ui
         Raise(Target, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, X, Y, 0))
     End Sub
 
+    ''' <summary>Types over a number box; it takes the text when read, as when the user leaves it.</summary>
+    Public Function TypeInto(Box As NumericUpDown, Text As String) As Decimal
+        Box.Text = ""
+        Box.Text = Text
+        Return Box.Value
+    End Function
+
     Public Function Shown(Of T As Form)(Window As T) As T
         Window.Show()
         Application.DoEvents()

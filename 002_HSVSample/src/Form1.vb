@@ -17,6 +17,7 @@ Public Class Form1
         Me.lnkDocument.Links.Add(0, lnkDocument.Text.Length, IO.Path.Combine(My.Application.Info.DirectoryPath, "./HSV_Spaceman_readme.txt"))
         '' ボタン用設定
         Output = btnToClipboard.Text.Replace("FF000000", "{0}")
+        PrintARGB(hsvColorPicker.GetRGB().ToArgb())
     End Sub
 
     '' <summary>クリップボードから取得</summary>
