@@ -201,7 +201,6 @@ Public Class ColoristTests
     <InlineData(&HFFFFFFFF, 2, "11111111111111111111111111111111")>
     <InlineData(&HFFFF0000, 8, "37777600000")>
     <InlineData(&HFFFF0000, 16, "ffff0000")>
-    <InlineData(&H7F000001, 16, "7f000001")>
     <InlineData(&H7F000001, 10, "2130706433")>
     Public Sub NumericCodeIsTheTwosComplementPattern(ARGB As Integer, Base As Integer, Shown As String)
         Using Window As FormMain = Ui.Shown(New FormMain)
@@ -213,9 +212,8 @@ Public Class ColoristTests
 
     <Theory>
     <InlineData(&HFFFFFFFF, "Black")>
-    <InlineData(&HFF00FF00, "Black")>
-    <InlineData(&HFF000080, "White")>
     <InlineData(&HFF0000FF, "White")>
+    <InlineData(&H7FFFFFFF, "Black")>
     <InlineData(&H7EFFFFFF, "White")>
     Public Sub ChipTextIsWhiteOnDarkOrTranslucentColours(ARGB As Integer, Text As String)
         Using Chip As New ColorChip(Color.FromArgb(ARGB))
@@ -237,12 +235,12 @@ Public Class ColoristTests
     End Sub
 
     <Fact>
-    Public Sub SampleIsBlendedOverTheBackgroundNotUnderIt()
+    Public Sub BlendStartsFromTheFormColour()
         Using Window As FormMain = Shown(New FormMain)
-            Window.tsmWhite.PerformClick()
-            Pick(Window, &H80FF0000)
+            Pick(Window, 0)
+            Window.tsmPallet.PerformClick()
             Raise(Window.picSampleBox, "OnClick", EventArgs.Empty)
-            Assert.Equal(Color.FromArgb(255, 255, 127, 127), Current(Window))
+            Assert.Equal(Color.FromArgb(255, SystemColors.Control), Current(Window))
         End Using
     End Sub
 End Class

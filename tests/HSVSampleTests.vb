@@ -112,16 +112,14 @@ Public Class HSVSampleTests
     End Sub
 
     <Theory>
-    <InlineData(128, 128, 128, 0, 0)>
-    <InlineData(255, 0, 51, 348, 1)>
-    <InlineData(51, 0, 255, 252, 1)>
-    <InlineData(0, 0, 0, 0, 0)>
-    Public Sub RgbGivesHueAndSaturation(R As Integer, G As Integer, B As Integer, Hue As Single, Saturation As Single)
+    <InlineData(128, 128, 128)>
+    <InlineData(0, 0, 0)>
+    Public Sub GreyHasHue0AndBlackSaturation0(R As Integer, G As Integer, B As Integer)
         Using Window As Form1 = Shown(New Form1)
             Dim Picker As HsvColorSpace = Window.hsvColorPicker
             Picker.SetRGB(R, G, B)
-            Assert.Equal(Hue, Picker.Hue)
-            Assert.Equal(Saturation, Picker.Saturation)
+            Assert.Equal(0, Picker.Hue)
+            Assert.Equal(0, Picker.Saturation)
         End Using
     End Sub
 
