@@ -53,6 +53,16 @@ Public Class ColoristTests
     End Sub
 
     <Fact>
+    Public Sub FarNamedColourFromAListKeepsTheChipRows()
+        Using Window As FormMain = Shown(New FormMain)
+            Dim Chips As Control.ControlCollection = Window.flpColorCollection.Controls
+            Window.cmbWebColor.SelectedItem = Chips("YellowGreen")
+            Assert.Equal(Color.YellowGreen, Current(Window))
+            Assert.NotEqual(Chips("ActiveBorder").Top, Chips("AliceBlue").Top)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PaletteRowsMakeAnUnnamedColour()
         Using Window As FormMain = Shown(New FormMain)
             Window.lstMemo.Items.Add("FF10FFFF")

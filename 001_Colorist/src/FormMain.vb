@@ -646,6 +646,7 @@ Public Class FormMain
                 .ScrollControlIntoView(ChoiceColorChip) '表示領域へスクロール（コンボボックス選択時）
             End If
             .ResumeLayout()
+            .PerformLayout()
         End With
     End Sub
 
