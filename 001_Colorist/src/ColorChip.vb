@@ -33,10 +33,10 @@ Public Class ColorChip
             Return _Selected
         End Get
         Set(value As Boolean)
+            ' Only a change rescales the chip; 23 becomes 46 and back to 23.
+            If _Selected = value Then Exit Property
             _Selected = value
             If _Selected Then
-                ' Each assignment rescales whatever the current value, so assign only on a change;
-                ' 23 becomes 46 and back to 23.
                 Me.Height = Me.Height * 2
             Else
                 Me.Height = Me.Height \ 2

@@ -328,7 +328,9 @@ Public Class FormMain
         With CType(sender, PictureBox)
             ' Inset by 4 horizontally and 8 vertically so the background color stays visible
             ' around a translucent sample.
-            e.Graphics.FillRectangle(New SolidBrush(CType(.Tag, Color)), Rectangle.Inflate(.ClientRectangle, -4, -8))
+            Using SampleBrush As New SolidBrush(CType(.Tag, Color))
+                e.Graphics.FillRectangle(SampleBrush, Rectangle.Inflate(.ClientRectangle, -4, -8))
+            End Using
         End With
     End Sub
     Private Sub picSampleBox_Click(sender As System.Object, e As System.EventArgs) Handles picSampleBox.Click
@@ -615,12 +617,14 @@ Public Class FormMain
         End With
 
         '　項目の前について「色スウォッチ」を描く
-        With e.Graphics
-            .FillRectangle(New SolidBrush(BoxColor), BoxRect) '色見本を描く
-            .DrawRectangle(Pens.Black, BoxRect)   '周りを線で囲む
-            '　文字列を描く，フォーカス矩形を付ける
-            .DrawString(Text, e.Font, New SolidBrush(e.ForeColor), Points)
-        End With
+        Using BoxBrush As New SolidBrush(BoxColor), TextBrush As New SolidBrush(e.ForeColor)
+            With e.Graphics
+                .FillRectangle(BoxBrush, BoxRect) '色見本を描く
+                .DrawRectangle(Pens.Black, BoxRect)   '周りを線で囲む
+                '　文字列を描く，フォーカス矩形を付ける
+                .DrawString(Text, e.Font, TextBrush, Points)
+            End With
+        End Using
 
         e.DrawFocusRectangle() '　項目全体にフォーカス矩形を描く
     End Sub

@@ -54,7 +54,9 @@ Partial Public Class FormSender
         btnSend.Enabled = True
     End Sub
     Private Sub FormSender_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        e.Graphics.FillRectangle(New HatchBrush(HatchStyle.WideUpwardDiagonal, Color.Gold, Color.Black), ClientRectangle)
+        Using Hatch As New HatchBrush(HatchStyle.WideUpwardDiagonal, Color.Gold, Color.Black)
+            e.Graphics.FillRectangle(Hatch, ClientRectangle)
+        End Using
     End Sub
 #End Region
 End Class

@@ -83,6 +83,9 @@ Public Class PalletElement
                     End With
                     nudValue.Value = ARGB.B
             End Select
+            ' The box alone may not change the color, so the slider and bar follow the new part here.
+            trkAdjust.Value = nudValue.Value
+            PicSampleBar.Refresh()
         End Set
     End Property
     Private _Part As PartNo
@@ -163,10 +166,11 @@ Public Class PalletElement
 
             ' グラデーション領域の作成
             With DirectCast(sender, PictureBox)
-                Dim Brush As New Drawing2D.LinearGradientBrush(.ClientRectangle, C2, C1, Drawing2D.LinearGradientMode.Horizontal)
+                Using Brush As New Drawing2D.LinearGradientBrush(.ClientRectangle, C2, C1, Drawing2D.LinearGradientMode.Horizontal)
 
-                ' 描画
-                e.Graphics.FillRectangle(Brush, .ClientRectangle)
+                    ' 描画
+                    e.Graphics.FillRectangle(Brush, .ClientRectangle)
+                End Using
             End With
         End With
     End Sub
