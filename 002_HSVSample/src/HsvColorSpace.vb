@@ -153,18 +153,23 @@ ByVal e As System.EventArgs)
             Dim i As Single
             ' Each 2-degree slice overlaps its neighbour so no gaps show between hues.
             For i = 0 To 360
-                Dim b As New SolidBrush(ConvertHSV2RGB(i, 1, 1))
-                .Tools.FillPie(b, InnerRect, i, 2)
-                .Tools.DrawPie(New Pen(b), InnerRect, i, 2)
+                Using b As New SolidBrush(ConvertHSV2RGB(i, 1, 1)), p As New Pen(b)
+                    .Tools.FillPie(b, InnerRect, i, 2)
+                    .Tools.DrawPie(p, InnerRect, i, 2)
+                End Using
             Next
 
             InnerRect.Inflate(-16, -16)
-            .Tools.FillEllipse(New SolidBrush(picHueRing.BackColor), InnerRect)
-            .Tools.DrawEllipse(New Pen(picHueRing.BackColor), InnerRect)
+            Using b As New SolidBrush(picHueRing.BackColor), p As New Pen(picHueRing.BackColor)
+                .Tools.FillEllipse(b, InnerRect)
+                .Tools.DrawEllipse(p, InnerRect)
+            End Using
 
-            .Tools.DrawString("H→", Me.Font, New SolidBrush(Me.ForeColor), .Canvas.Width - 19, .Center.Y, New StringFormat(StringFormatFlags.DirectionVertical) With {.LineAlignment = StringAlignment.Far})
-            .Tools.DrawString("S→", Me.Font, New SolidBrush(Me.ForeColor), picSandV.Left, picSandV.Bottom + 2)
-            .Tools.DrawString("←V", Me.Font, New SolidBrush(Me.ForeColor), picSandV.Left - 3, picSandV.Bottom, New StringFormat(StringFormatFlags.DirectionVertical) With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Far})
+            Using b As New SolidBrush(Me.ForeColor)
+                .Tools.DrawString("H→", Me.Font, b, .Canvas.Width - 19, .Center.Y, New StringFormat(StringFormatFlags.DirectionVertical) With {.LineAlignment = StringAlignment.Far})
+                .Tools.DrawString("S→", Me.Font, b, picSandV.Left, picSandV.Bottom + 2)
+                .Tools.DrawString("←V", Me.Font, b, picSandV.Left - 3, picSandV.Bottom, New StringFormat(StringFormatFlags.DirectionVertical) With {.Alignment = StringAlignment.Far, .LineAlignment = StringAlignment.Far})
+            End Using
 
         End With
 
