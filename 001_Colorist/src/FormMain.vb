@@ -31,7 +31,7 @@ Public Class FormMain
     Private Const PRESET_FILE_NAME As String = "preset.csv" 'プリセット用ファイル名
 
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormMain_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         '　タイトル・説明・アプリケーション情報等の設定
         With My.Application.Info
@@ -123,7 +123,7 @@ Public Class FormMain
 
     End Sub
 
-    Private Sub Form1_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FormMain_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         'フォームを閉じようとした時に、メモの書き込みを指示していない場合。
         If MemoChange Then
             Select Case MessageBox.Show("「覚え書き」が、変更されています。" & vbCrLf & "保存しますか？", Me.Text, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Information)
@@ -188,7 +188,7 @@ Public Class FormMain
             ' an exact match. Example: 12.5 for Navy gives "( 13) Navy", and an exact match gives
             ' "(  0)*White".
             DrawColorBoxItem(String.Format("({0,3:##0}){2}{1}", _
-                                           System.Math.Round(CDbl(.NearnessValue), MidpointRounding.AwayFromZero), _
+                                           System.Math.Round(.NearnessValue, MidpointRounding.AwayFromZero), _
                                            .ColorName, _
                                            IIf(.NearnessValue = 0, "*", " ")), _
                              Color.FromName(.ColorName), _
@@ -406,7 +406,7 @@ Public Class FormMain
             ' same ColorChip objects shown in the panel.
             For Each tmpColor As ColorChip In cmbDefinitionColor.Items
                 .Items.Add(New ColorBrotherItem With {.ColorName = tmpColor.SpecimenColor.Name, _
-                                                      .NearnessValue = CDbl(tmpColor.Nearness(CType(Me.picSampleBox.Tag, Color)))})
+                                                      .NearnessValue = tmpColor.Nearness(CType(Me.picSampleBox.Tag, Color))})
             Next
             ' Items is not a List, so ArrayList.Adapter wraps it to sort in place inside
             ' BeginUpdate.
@@ -769,7 +769,7 @@ Public Class FormMain
 
     End Sub
     Private Sub StatusRewrite()
-        ' Tag is still Nothing while PresetLoad runs during Form1_Load, because
+        ' Tag is still Nothing while PresetLoad runs during FormMain_Load, because
         ' ColorReplace(White) comes after it. A preset click at that point only sets the format.
         If picSampleBox.Tag Is Nothing Then Exit Sub
 
@@ -930,7 +930,7 @@ Public Class FormMain
             End Using
         Catch ex As Exception
             MessageBox.Show("「覚え書き」の保存中にエラーが発生しました。" & vbCrLf & vbCrLf & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-            ' Rethrown so Form1_FormClosing can cancel the close and keep the unsaved memo.
+            ' Rethrown so FormMain_FormClosing can cancel the close and keep the unsaved memo.
             Throw
         End Try
     End Sub

@@ -11,7 +11,7 @@ Partial Public Class FormSender
             Return cp
         End Get
     End Property
-    Private Const WS_EX_NOACTIVATE As Integer = 134217728
+    Private Const WS_EX_NOACTIVATE As Integer = &H8000000
 #End Region
 
 #Region "狸構造体"

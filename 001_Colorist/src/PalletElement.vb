@@ -142,7 +142,7 @@ Public Class PalletElement
     End Sub
     Private Sub PicSampleBar_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles PicSampleBar.Paint
         Dim C1, C2 As Color
-        Const Alpha As Byte = 255
+        Const Full As Byte = 255
 
         With ARGB
             ' 元になる色を作る
@@ -152,16 +152,16 @@ Public Class PalletElement
                 ' transparent.
                 Case PartNo.Alpha
                     C2 = Color.FromArgb(0, .R, .G, .B)
-                    C1 = Color.FromArgb(Alpha, .R, .G, .B)
+                    C1 = Color.FromArgb(Full, .R, .G, .B)
                 Case PartNo.Red
                     C2 = Color.FromArgb(.A, 0, .G, .B)
-                    C1 = Color.FromArgb(.A, Alpha, .G, .B)
+                    C1 = Color.FromArgb(.A, Full, .G, .B)
                 Case PartNo.Green
                     C2 = Color.FromArgb(.A, .R, 0, .B)
-                    C1 = Color.FromArgb(.A, .R, Alpha, .B)
+                    C1 = Color.FromArgb(.A, .R, Full, .B)
                 Case Else 'PartNo.Blue
                     C2 = Color.FromArgb(.A, .R, .G, 0)
-                    C1 = Color.FromArgb(.A, .R, .G, Alpha)
+                    C1 = Color.FromArgb(.A, .R, .G, Full)
             End Select
 
             ' グラデーション領域の作成
