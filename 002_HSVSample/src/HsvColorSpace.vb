@@ -71,8 +71,7 @@ ByVal e As System.EventArgs)
 
         If e.Button <> Windows.Forms.MouseButtons.None Then
 
-            Dim Angle As Single = CSng(GarneNix.MathematicsEx.MathMethodPack.GetAngle(ScreenHueRing.Center, e.Location, False))
-            _hue = Angle
+            _hue = CSng(GarneNix.MathematicsEx.MathMethodPack.GetAngle(ScreenHueRing.Center, e.Location, False))
             picHueRing.Refresh()
             ' Every point in the square depends on the hue, so a new hue means regenerating the
             ' square.
@@ -188,9 +187,9 @@ ByVal e As System.EventArgs)
 
             Value = 0
             ' Rows are filled bottom-up from V = 0, matching the inverted Y in the mouse handler.
-            For j = CInt(Me.picSandV.ClientSize.Height - 1) To 0 Step -1
+            For j = Me.picSandV.ClientSize.Height - 1 To 0 Step -1
                 Saturation = 0
-                For i = 0 To CInt(Me.picSandV.ClientSize.Width - 1)
+                For i = 0 To Me.picSandV.ClientSize.Width - 1
                     .SetPixel(i, j, Me.ConvertHSV2RGB(Me.Hue, Saturation, Value))
                     Saturation += deltaS
                 Next
